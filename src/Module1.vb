@@ -18,7 +18,7 @@ Module Module1
 
             currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 
-            If currentVersion > Application.ProductVersion Then
+            If New Version(currentVersion) > New Version(Application.ProductVersion) Then
                 frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & currentVersion & "</font></font></b>"
                 frmAutoUpdate.Show(Form1)
                 ' The file is deleted here too, or the next check's download would fail.
@@ -55,7 +55,7 @@ Module Module1
 
             currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 
-            If currentVersion > Application.ProductVersion Then
+            If New Version(currentVersion) > New Version(Application.ProductVersion) Then
                 frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & currentVersion & "</font></font></b>"
                 frmAutoUpdate.Show(Form1)
                 Kill(Application.CommonAppDataPath & "passwort.ini")
