@@ -12,16 +12,20 @@ Module Module1
         '#####################################################################
         Dim currentVersion As String
         If My.Computer.Network.IsAvailable Then 'Prüfen ob das Netzwerk verfügbar ist.
-            ' DownloadFile without the overwrite flag fails if the target file already exists, so
-            ' both branches below delete it again after reading.
-            My.Computer.Network.DownloadFile("http://www.updates.example/update/passwort.ini", Application.CommonAppDataPath & "passwort.ini")
+            ' The overwrite flag replaces a download that an interrupted check left behind; both
+            ' branches below still delete it after reading.
+            Try
+                My.Computer.Network.DownloadFile("http://www.updates.example/update/passwort.ini", Application.CommonAppDataPath & "passwort.ini", "", "", False, 100000, True)
+            Catch ex As Net.WebException
+                Exit Sub 'Server nicht erreichbar
+            End Try
 
             currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 
             If New Version(currentVersion) > New Version(Application.ProductVersion) Then
                 frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & currentVersion & "</font></font></b>"
                 frmAutoUpdate.Show(Form1)
-                ' The file is deleted here too, or the next check's download would fail.
+                ' The file is deleted here too, as in the other branch.
                 Kill(Application.CommonAppDataPath & "passwort.ini")
 
                 DesktopAlert.AlertPosition = CType(1, eAlertPosition)
@@ -51,7 +55,11 @@ Module Module1
         '#####################################################################
         Dim currentVersion As String
         If My.Computer.Network.IsAvailable Then 'Prüfen ob das Netzwerk verfügbar ist.
-            My.Computer.Network.DownloadFile("http://www.updates.example/update/passwort.ini", Application.CommonAppDataPath & "passwort.ini")
+            Try
+                My.Computer.Network.DownloadFile("http://www.updates.example/update/passwort.ini", Application.CommonAppDataPath & "passwort.ini", "", "", False, 100000, True)
+            Catch ex As Net.WebException
+                Exit Sub 'Server nicht erreichbar
+            End Try
 
             currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 

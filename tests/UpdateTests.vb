@@ -8,7 +8,6 @@ Public Class UpdateTests
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://*:8765/")
         listener.Start()
-        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:8765/")
         Task.Run(Sub()
                      Do
                          Dim context = listener.GetContext()
@@ -23,10 +22,12 @@ Public Class UpdateTests
     ' Under Mono, Application.ProductVersion is the calling assembly's: Module1 sees the program's.
     Private Shared ReadOnly Current As String = FileVersionInfo.GetVersionInfo(GetType(Module1).Assembly.Location).ProductVersion
     Private Shared ReadOnly Newer As String = Current & ".1"
+    Private Shared ReadOnly Download As String = Application.CommonAppDataPath & "passwort.ini"
 
-    ' A download that a failed test left behind would fail the tests after it.
+    ' A download that an interrupted check left behind must not stop the next check.
     Public Sub New()
-        IO.File.Delete(Application.CommonAppDataPath & "passwort.ini")
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:8765/")
+        IO.File.WriteAllText(Download, "")
     End Sub
 
     ' Runs a job that opens a modal window, hands that window to handle from a timer, closes it and returns it.
@@ -49,10 +50,10 @@ Public Class UpdateTests
     <Fact>
     Public Sub NewerVersionOpensUpdateWindowOwnedByForm1()
         Online = Newer
-        ' Three checks in a row: each succeeds only if the one before deleted its download.
         For Each check In New Action() {AddressOf Updatepruefung, AddressOf Updatepruefung_manuell, AddressOf Updatepruefung}
             My.Forms.frmAutoUpdate.Dispose()
             check()
+            Assert.False(IO.File.Exists(Download))
             Assert.Equal("http://www.updates.example/update/passwort.ini", Requested)
             Assert.True(My.Forms.frmAutoUpdate.Visible)
             Assert.Same(My.Forms.Form1, My.Forms.frmAutoUpdate.Owner)
@@ -64,8 +65,13 @@ Public Class UpdateTests
     Public Sub SameVersionShowsNothingSilentlyAndAMessageBoxManually()
         Online = Current
         Updatepruefung()
+        Assert.False(IO.File.Exists(Download))
         Assert.Equal("Kein Update verfügbar", WhileModal(AddressOf Updatepruefung_manuell)?.Text)
+        Assert.False(IO.File.Exists(Download))
+        ' Nor does a server that can't be reached.
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1/")
         Updatepruefung()
+        Updatepruefung_manuell()
         Assert.False(My.Forms.frmAutoUpdate.Visible)
     End Sub
 
