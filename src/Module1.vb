@@ -10,7 +10,7 @@ Module Module1
         '#####################################################################
         'Aktuelle Versionsnummer prüfen und ggf auf QR-Code hinweisen
         '#####################################################################
-        Dim currentVersion As String
+        Dim onlineVersion As String
         If My.Computer.Network.IsAvailable Then 'Prüfen ob das Netzwerk verfügbar ist.
             ' The overwrite flag replaces a download that an interrupted check left behind; both
             ' branches below still delete it after reading.
@@ -20,10 +20,10 @@ Module Module1
                 Exit Sub 'Server nicht erreichbar
             End Try
 
-            currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
+            onlineVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 
-            If New Version(currentVersion) > New Version(Application.ProductVersion) Then
-                frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & currentVersion & "</font></font></b>"
+            If New Version(onlineVersion) > New Version(Application.ProductVersion) Then
+                frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & onlineVersion & "</font></font></b>"
                 frmAutoUpdate.Show(Form1)
                 ' The file is deleted here too, as in the other branch.
                 Kill(Application.CommonAppDataPath & "passwort.ini")
@@ -53,7 +53,7 @@ Module Module1
         '#####################################################################
         'Aktuelle Versionsnummer prüfen und ggf auf QR-Code hinweisen
         '#####################################################################
-        Dim currentVersion As String
+        Dim onlineVersion As String
         If My.Computer.Network.IsAvailable Then 'Prüfen ob das Netzwerk verfügbar ist.
             Try
                 My.Computer.Network.DownloadFile("http://www.updates.example/update/passwort.ini", Application.CommonAppDataPath & "passwort.ini", "", "", False, 100000, True)
@@ -61,10 +61,10 @@ Module Module1
                 Exit Sub 'Server nicht erreichbar
             End Try
 
-            currentVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
+            onlineVersion = My.Computer.FileSystem.ReadAllText(Application.CommonAppDataPath & "passwort.ini")
 
-            If New Version(currentVersion) > New Version(Application.ProductVersion) Then
-                frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & currentVersion & "</font></font></b>"
+            If New Version(onlineVersion) > New Version(Application.ProductVersion) Then
+                frmAutoUpdate.lblOnline.Text = "<b><font size=""+10""><font color=""#B02B2C"">" & onlineVersion & "</font></font></b>"
                 frmAutoUpdate.Show(Form1)
                 Kill(Application.CommonAppDataPath & "passwort.ini")
 
