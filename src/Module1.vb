@@ -28,8 +28,8 @@ Module Module1
                 ' The file is deleted here too, as in the other branch.
                 Kill(Application.CommonAppDataPath & "passwort.ini")
 
-                DesktopAlert.AlertPosition = CType(1, eAlertPosition)
-                DesktopAlert.AlertColor = CType(6, eDesktopAlertColor)
+                DesktopAlert.AlertPosition = eAlertPosition.TopRight
+                DesktopAlert.AlertColor = eDesktopAlertColor.Graphite
                 DesktopAlert.AutoCloseTimeOut = 10 '10 Sekunden Anzeige
                 ' Needed so the <b> tags in the text are rendered.
                 DesktopAlert.TextMarkupEnabled = True
@@ -68,8 +68,8 @@ Module Module1
                 frmAutoUpdate.Show(Form1)
                 Kill(Application.CommonAppDataPath & "passwort.ini")
 
-                DesktopAlert.AlertPosition = CType(1, eAlertPosition)
-                DesktopAlert.AlertColor = CType(6, eDesktopAlertColor)
+                DesktopAlert.AlertPosition = eAlertPosition.TopRight
+                DesktopAlert.AlertColor = eDesktopAlertColor.Graphite
                 DesktopAlert.AutoCloseTimeOut = 10 '10 Sekunden Anzeige
                 DesktopAlert.TextMarkupEnabled = True
                 DesktopAlert.Show("Es ist eine neue Version verfügbar. Bitte aktualisieren Sie die Software <b>QR-Code Creator</b>.", My.Resources.NewUpdate)
